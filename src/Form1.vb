@@ -363,7 +363,7 @@ Public Class Form1
 
     End Function
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Friend Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         ' The trial expires 30 days after StartDate. On the first run StartDate is not yet set, so
