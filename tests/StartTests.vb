@@ -1,11 +1,9 @@
-<Collection("Program")>
 Public Class StartTests
-    Implements IDisposable
+    Inherits ProgramTest
 
     <Fact>
     Sub StartTakesTheStoredSettingsAndRecordsTheFirstRun()
         Dim Settings = Global.ImageArranger.My.MySettings.Default
-        Settings.FirstRun = True
         Settings.FirstOption = False
         Settings.ThumbnailSize = 150
         Settings.ColumnAmount = 3
@@ -26,7 +24,11 @@ Public Class StartTests
         Assert.False(Settings.FirstRun)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Finish()
+    <Fact>
+    Sub ExitEndsTheProgram()
+        Dim Program = Process.Start(New ProcessStartInfo("mono", """" & GetType(Global.ImageArranger.Form1).Assembly.Location & """") With {.UseShellExecute = False})
+        ' File at the left of the menu bar, then Exit, the third item of its menu.
+        Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ""^Image Arranger$"" mousemove --window %1 30 15 click 1 sleep 0.5 mousemove --window %1 60 84 click 1") With {.UseShellExecute = False})
+        Assert.True(Program.WaitForExit(20000))
     End Sub
 End Class
