@@ -515,12 +515,9 @@ Public Class Form1
     End Sub
 
     Private Sub FolderAdd(ByVal FolderPath As String)
-        ' CodeBase is a file URI. After GetDirectoryName the text starts with "file:\", so index 1
-        ' of the split holds the local program folder.
-        Dim mypath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
-        Dim myReference() As String
-        myReference = Split(mypath, "file:\")
-        If My.Computer.FileSystem.FileExists(myReference(1) & "\" & "Folder.png") Then
+        ' mypath is the program's folder, where Folder.png lies beside the exe.
+        Dim mypath As String = My.Application.Info.DirectoryPath
+        If My.Computer.FileSystem.FileExists(mypath & "\" & "Folder.png") Then
             If FolderNumber = 0 Then
                 ' Positions are computed once, on the first folder. They are horizontal offsets
                 ' stepping by Panel1.Height - 10, so a height of 120 gives 20, 130, 240 and so on.
@@ -538,7 +535,7 @@ Public Class Form1
             Dim pb As New PictureBox()
             Controls.Add(pb)
             pb.Parent = Panel1
-            Dim fs As FileStream = New FileStream(myReference(1) & "/" & "Folder.png", FileMode.Open, FileAccess.Read)
+            Dim fs As FileStream = New FileStream(mypath & "/" & "Folder.png", FileMode.Open, FileAccess.Read)
             pb.Image = Image.FromStream(fs)
             fs.Close()
             pb.Location = New Point(FolderTop(FolderNumber), 4)
@@ -638,11 +635,9 @@ Public Class Form1
         Dict.Remove("Pic")
     End Sub
     Private Sub HelpToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem1.Click
-        Dim mypath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
-        Dim myReference() As String
-        myReference = Split(mypath, "file:\")
-        If My.Computer.FileSystem.FileExists(myReference(1) & "\" & "Manual\manual.html") Then
-            System.Diagnostics.Process.Start(myReference(1) & "\" & "Manual\manual.html")
+        Dim mypath As String = My.Application.Info.DirectoryPath
+        If My.Computer.FileSystem.FileExists(mypath & "\" & "Manual\manual.html") Then
+            System.Diagnostics.Process.Start(mypath & "\" & "Manual\manual.html")
         Else
             MsgBox("Help file is not found.", MsgBoxStyle.OkOnly, "Error")
         End If
@@ -673,15 +668,13 @@ Public Class Form1
     End Sub
 
     Private Sub SerialToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SerialToolStripMenuItem.Click
-        Dim mypath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
-        Dim myReference() As String
-        myReference = Split(mypath, "file:\")
-        myReference(1) = myReference(1) & "\"
-        If Not My.Computer.FileSystem.FileExists(myReference(1) & "reg.key") Then
+        Dim mypath As String = My.Application.Info.DirectoryPath
+        mypath = mypath & "\"
+        If Not My.Computer.FileSystem.FileExists(mypath & "reg.key") Then
             Dim Serial As String = InputBox("Enter serial", "Serial")
             If Serial = "SERIAL_PLACEHOLDER" Then
                 MsgBox("Registration complete!", MsgBoxStyle.OkOnly, "Registration complete!")
-                File.Create(myReference(1) & "reg.key")
+                File.Create(mypath & "reg.key")
             Else
                 MsgBox("Wrong serial", MsgBoxStyle.OkOnly, "Error")
             End If
