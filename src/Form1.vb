@@ -173,9 +173,7 @@ Public Class Form1
         If MouseButtons = Windows.Forms.MouseButtons.Middle Then
 
             If (My.Computer.FileSystem.FileExists(FilePath & sender.Tag)) Then
-                ' The extension comparison is case-sensitive, so only lowercase extensions open
-                ' here.
-                If (IO.Path.GetExtension(FilePath & sender.tag) = ".jpg") OrElse (IO.Path.GetExtension(FilePath & sender.tag) = ".jpeg") OrElse (IO.Path.GetExtension(FilePath & sender.tag) = ".png") OrElse (IO.Path.GetExtension(FilePath & sender.tag) = ".gif") OrElse (IO.Path.GetExtension(FilePath & sender.tag) = ".bmp") Then
+                If (LCase(IO.Path.GetExtension(FilePath & sender.tag)) = ".jpg") OrElse (LCase(IO.Path.GetExtension(FilePath & sender.tag)) = ".jpeg") OrElse (LCase(IO.Path.GetExtension(FilePath & sender.tag)) = ".png") OrElse (LCase(IO.Path.GetExtension(FilePath & sender.tag)) = ".gif") OrElse (LCase(IO.Path.GetExtension(FilePath & sender.tag)) = ".bmp") Then
                     Process.Start(FilePath & sender.tag)
                 Else
                     MsgBox("This is not supported image file, or it heve a weong extension.", MsgBoxStyle.OkOnly, "Error")
@@ -421,7 +419,7 @@ Public Class Form1
                     HBorder = 82
                 Case 1152
                     THSize = 200
-                    Column = 1
+                    Column = 4
                     HBorder = 36
                 Case 1280
                     THSize = 200

@@ -25,6 +25,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub FirstStartFillsA1152WideScreenWithFiveColumns()
+        Assert.Equal(1152, Screen.PrimaryScreen.Bounds.Width)
+        Dim Main = Ui.Start()
+        Dim Names = {"1.png", "2.png", "3.png", "4.png", "5.png", "6.png"}
+        Ui.Open(Main, Ui.Pictures(Names), Names)
+        Dim Shown = Main.Panel2.Controls.OfType(Of PictureBox)()
+        Assert.Equal(5, Shown.Select(Function(p) p.Left).Distinct().Count())
+        Assert.Equal(1152, Shown.Max(Function(p) p.Right) + Main.HBorder)
+    End Sub
+
+    <Fact>
     Sub ExitEndsTheProgram()
         Dim Program = Process.Start(New ProcessStartInfo("mono", """" & GetType(Global.ImageArranger.Form1).Assembly.Location & """") With {.UseShellExecute = False})
         ' File at the left of the menu bar, then Exit, the third item of its menu.
