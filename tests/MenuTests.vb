@@ -44,6 +44,44 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Sub OptionsSavedReachTheSettingsAndTheNextOpen()
+        Dim Main = Ui.Start()
+        Main.OptionsToolStripMenuItem1.PerformClick()
+        Dim Options = Global.ImageArranger.My.MyProject.Forms.Form2
+        Options.NumericUpDown1.Value = 100
+        Options.NumericUpDown2.Value = 2
+        Options.NumericUpDown6.Value = 10
+        Options.CheckBox3.Checked = False
+        ' Red, the first of the second row of base colours.
+        Ui.Answer("OK", Pick:=Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Location = New Point(0, 38))
+        Options.Button1.PerformClick()
+        Options.Button5.PerformClick()
+
+        Dim Settings = Global.ImageArranger.My.MySettings.Default
+        Assert.Equal({100, 2, 10}, {Settings.ThumbnailSize, Settings.ColumnAmount, Settings.BetweenSpace})
+        Assert.Equal(Color.Red.ToArgb(), Settings.LabelColor.ToArgb())
+        Assert.False(Settings.FirstOption)
+        Assert.False(Main.MenuStrip1.Visible)
+        Dim Names = {"a.png", "b.png", "c.png"}
+        Ui.Open(Main, Ui.Pictures(Names), Names)
+        Dim Third = Main.Panel2.Controls.OfType(Of PictureBox)().Last()
+        Assert.Equal(New Rectangle(Main.HBorder, Main.VBorder + 110, 100, 100), Third.Bounds)
+        Assert.Equal(Color.Red.ToArgb(), Main.Panel2.Controls.OfType(Of Label)().First().ForeColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Sub OptionsCancelChangesNothing()
+        Dim Main = Ui.Start()
+        Main.OptionsToolStripMenuItem.PerformClick()
+        Dim Options = Global.ImageArranger.My.MyProject.Forms.Form2
+        Options.NumericUpDown1.Value = 100
+        Options.Button6.PerformClick()
+        Assert.Equal(200, Global.ImageArranger.My.MySettings.Default.ThumbnailSize)
+        Assert.Equal(200, Main.THSize)
+        Assert.True(Global.ImageArranger.My.MySettings.Default.FirstOption)
+    End Sub
+
+    <Fact>
     Sub HelpFindsTheManualBesideTheProgram()
         Dim Main = Ui.Start()
         ' Opening it fails under this Mono: the code found the file and got as far as opening it.
