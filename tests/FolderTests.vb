@@ -7,10 +7,6 @@ Public Class FolderTests
         Return Main.Panel1.Controls.OfType(Of PictureBox)().Select(Function(p) CStr(p.Tag)).ToArray()
     End Function
 
-    Function Picture(Main As Global.ImageArranger.Form1, Name As String) As PictureBox
-        Return Main.Panel2.Controls.OfType(Of PictureBox)().Single(Function(p) p.Tag = Name)
-    End Function
-
     ''' <summary>Folders and files dropped on the folder panel.</summary>
     Sub Drop(Main As Global.ImageArranger.Form1, ParamArray Items As String())
         Dim Dropped As New DragEventArgs(New DataObject(DataFormats.FileDrop, Items), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
@@ -39,10 +35,10 @@ Public Class FolderTests
         Ui.Open(Main, Folder, "a.png")
         Ui.Answer("OK", "x:y")
         Ui.Answer("OK")
-        Ui.Click(Picture(Main, "a.png"), 3, "alt")
+        Ui.Click(Ui.Picture(Main, "a.png"), 3, "alt")
         Assert.StartsWith("Error: Don not use following symbols in folder name", Ui.Seen.Single())
         Ui.Answer("OK")
-        Ui.Click(Picture(Main, "a.png"), 3, "alt")
+        Ui.Click(Ui.Picture(Main, "a.png"), 3, "alt")
         Assert.True(Directory.Exists(Path.Combine(Folder, "a")))
         Assert.Equal({Folder & "\a\"}, Tags(Main))
     End Sub
@@ -66,20 +62,20 @@ Public Class FolderTests
         Drop(Main, Target)
         Dim Icon = Main.Panel1.Controls.OfType(Of PictureBox)().Single()
 
-        Ui.Click(Picture(Main, "a.png"), 1)
+        Ui.Click(Ui.Picture(Main, "a.png"), 1)
         Ui.Click(Icon, 1)
         Assert.False(File.Exists(Path.Combine(Folder, "a.png")))
         Assert.True(File.Exists(Path.Combine(Target, "a.png")))
         Assert.Equal({"b.png", "c.png"}, Main.Panel2.Controls.OfType(Of Label)().Select(Function(l) l.Text))
 
         Main.CopyModeToolStripMenuItem1.PerformClick()
-        Ui.Click(Picture(Main, "c.png"), 1)
+        Ui.Click(Ui.Picture(Main, "c.png"), 1)
         Ui.Click(Icon, 1)
         Assert.True(File.Exists(Path.Combine(Folder, "c.png")) And File.Exists(Path.Combine(Target, "c.png")))
         Assert.Equal(2, Main.Panel2.Controls.OfType(Of PictureBox)().Count())
 
         Ui.Answer("OK")
-        Ui.Click(Picture(Main, "b.png"), 1)
+        Ui.Click(Ui.Picture(Main, "b.png"), 1)
         Ui.Click(Icon, 1)
         Assert.Equal("Error: File with this name is already exist!", Ui.Seen.Single())
         Assert.True(File.Exists(Path.Combine(Folder, "b.png")))

@@ -3,10 +3,6 @@ Imports System.IO
 Public Class GridTests
     Inherits ProgramTest
 
-    Function Picture(Main As Global.ImageArranger.Form1, Name As String) As PictureBox
-        Return Main.Panel2.Controls.OfType(Of PictureBox)().Single(Function(p) p.Tag = Name)
-    End Function
-
     Function Labels(Main As Global.ImageArranger.Form1) As String()
         Return Main.Panel2.Controls.OfType(Of Label)().OrderBy(Function(l) l.Top * 10000 + l.Left).Select(Function(l) l.Text).ToArray()
     End Function
@@ -44,7 +40,7 @@ Public Class GridTests
         Dim Folder = Ui.Pictures("a.png", "b.jpg")
         Dim A = File.ReadAllBytes(Path.Combine(Folder, "a.png")), B = File.ReadAllBytes(Path.Combine(Folder, "b.jpg"))
         Ui.Open(Main, Folder, "a.png", "b.jpg")
-        Dim First = Picture(Main, "a.png"), Second = Picture(Main, "b.jpg")
+        Dim First = Ui.Picture(Main, "a.png"), Second = Ui.Picture(Main, "b.jpg")
         Dim Places = {First.Location, Second.Location}
 
         Ui.Click(First, 1)
@@ -66,7 +62,7 @@ Public Class GridTests
         Dim Folder = Ui.Pictures("a.png", "b.jpg")
         Dim A = File.ReadAllBytes(Path.Combine(Folder, "a.png"))
         Ui.Open(Main, Folder, "a.png", "b.jpg")
-        Dim First = Picture(Main, "a.png"), Second = Picture(Main, "b.jpg")
+        Dim First = Ui.Picture(Main, "a.png"), Second = Ui.Picture(Main, "b.jpg")
         Dim Places = {First.Location, Second.Location}
         Ui.Click(First, 1)
         Ui.Click(Second, 1)
@@ -86,7 +82,7 @@ Public Class GridTests
         Dim Main = Ui.Start()
         Dim Folder = Ui.Pictures("a.png", "b.png")
         Ui.Open(Main, Folder, "a.png", "b.png")
-        Dim First = Picture(Main, "a.png")
+        Dim First = Ui.Picture(Main, "a.png")
         Ui.Answer("OK", "new.png")
         Ui.Click(First, 3)
         Assert.True(File.Exists(Path.Combine(Folder, "new.png")))
@@ -110,10 +106,10 @@ Public Class GridTests
         Dim Folder = Ui.Pictures("a.png", "b.png")
         Ui.Open(Main, Folder, "a.png", "b.png")
         Ui.Answer("Cancel")
-        Ui.Click(Picture(Main, "a.png"), 3, "ctrl")
+        Ui.Click(Ui.Picture(Main, "a.png"), 3, "ctrl")
         Assert.True(File.Exists(Path.Combine(Folder, "a.png")))
         Ui.Answer("OK")
-        Ui.Click(Picture(Main, "a.png"), 3, "ctrl")
+        Ui.Click(Ui.Picture(Main, "a.png"), 3, "ctrl")
         Assert.False(File.Exists(Path.Combine(Folder, "a.png")))
         Assert.Equal({"b.png"}, Main.Panel2.Controls.OfType(Of PictureBox)().Select(Function(p) p.Tag))
         Assert.Equal({"b.png"}, Labels(Main))
@@ -124,11 +120,11 @@ Public Class GridTests
         Dim Main = Ui.Start()
         Dim Folder = Ui.Pictures("PHOTO.JPG", "notes.txt")
         Ui.Open(Main, Folder, "PHOTO.JPG", "notes.txt")
-        Ui.Click(Picture(Main, "PHOTO.JPG"), 2)
+        Ui.Click(Ui.Picture(Main, "PHOTO.JPG"), 2)
         ' The viewer's start fails under this Mono: the code got as far as starting it.
         Assert.IsType(Of ComponentModel.Win32Exception)(Ui.Errors.Single())
         Ui.Answer("OK")
-        Ui.Click(Picture(Main, "notes.txt"), 2)
+        Ui.Click(Ui.Picture(Main, "notes.txt"), 2)
         Assert.StartsWith("Error: This is not supported image file", Ui.Seen.Single())
     End Sub
 End Class

@@ -132,6 +132,11 @@ Module Ui
         Return Folder
     End Function
 
+    ''' <summary>The picture in the grid whose file has this name.</summary>
+    Function Picture(Main As Global.ImageArranger.Form1, Name As String) As PictureBox
+        Return Main.Panel2.Controls.OfType(Of PictureBox)().Single(Function(p) p.Tag = Name)
+    End Function
+
     ''' <summary>What a user types into a file dialog to pick these files of Folder.</summary>
     Function Paths(Folder As String, ParamArray Names As String()) As String
         Return String.Join(" ", Names.Select(Function(n) """" & IO.Path.Combine(Folder, n) & """"))
