@@ -99,12 +99,14 @@ Public Class Form1
                     ' full image is shown.
                     If TH = True Then
                         Dim fs As FileStream = New FileStream(FileName(C), FileMode.Open, FileAccess.Read)
-                        pb.Image = ScaleImage(Image.FromStream(fs), THSize, THSize)
+                        Dim Full As Image = Image.FromStream(fs)
+                        pb.Image = ScaleImage(Full, THSize, THSize)
+                        Full.Dispose()
                         fs.Close()
                     Else
                         Dim fs As FileStream = New FileStream(FileName(C), FileMode.Open, FileAccess.Read)
                         pb.Image = ScaleImage(Image.FromStream(fs), THSize, THSize)
-                        pb.Image = Image.FromStream(fs)
+                        pb.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(FileName(C))))
                         fs.Close()
                     End If
 
@@ -534,7 +536,7 @@ Public Class Form1
             Controls.Add(pb)
             pb.Parent = Panel1
             Dim fs As FileStream = New FileStream(mypath & "/" & "Folder.png", FileMode.Open, FileAccess.Read)
-            pb.Image = Image.FromStream(fs)
+            pb.Image = New Bitmap(Image.FromStream(fs))
             fs.Close()
             pb.Location = New Point(FolderTop(FolderNumber), 4)
             ' Icons are Panel1.Height - 24 square, which leaves 20 px below them for the label.

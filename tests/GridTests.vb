@@ -19,6 +19,11 @@ Public Class GridTests
         Next
         Assert.Equal({"a.png", "b.png", "c.png"}, Labels(Main))
         Assert.Equal(Folder & "\", Global.ImageArranger.My.MySettings.Default.InitialFolder)
+        Assert.Equal(New Size(200, 150), Shown(1).Image.Size)
+        ' Without true thumbnails each picture box holds the whole picture.
+        Main.TH = False
+        Ui.Open(Main, Folder, "c.png", "a.png", "b.png")
+        Assert.Equal({41, 40, 42}, Main.Panel2.Controls.OfType(Of PictureBox)().Select(Function(p) p.Image.Width))
 
         Main.Column = 0
         ' Only the count matters. They are no pictures, for Mono's file dialog hangs when it is
