@@ -15,7 +15,7 @@ Public Class Form1
     Dim UndoArray(7) As String
     Dim UndoDict As New Dictionary(Of String, Control)()
     Dim FolderNumber As Integer = 0
-    Dim FolderTop(100) As Integer
+    Dim FolderLeft(100) As Integer
     Public PBDict As New Dictionary(Of String, Control)()
     Public LBDict As New Dictionary(Of String, Control)()
     Dim DicExist As Boolean = False
@@ -523,7 +523,7 @@ Public Class Form1
                 ' stepping by Panel1.Height - 10, so a height of 120 gives 20, 130, 240 and so on.
                 ' Only 100 slots exist.
                 For C = 0 To 99
-                    FolderTop(C) = C * (Panel1.Height - 10) + 20
+                    FolderLeft(C) = C * (Panel1.Height - 10) + 20
 
                 Next
             End If
@@ -538,7 +538,7 @@ Public Class Form1
             Dim fs As FileStream = New FileStream(mypath & "/" & "Folder.png", FileMode.Open, FileAccess.Read)
             pb.Image = New Bitmap(Image.FromStream(fs))
             fs.Close()
-            pb.Location = New Point(FolderTop(FolderNumber), 4)
+            pb.Location = New Point(FolderLeft(FolderNumber), 4)
             ' Icons are Panel1.Height - 24 square, which leaves 20 px below them for the label.
             pb.Size = New Size(Panel1.Height - 24, Panel1.Height - 24)
             pb.SizeMode = PictureBoxSizeMode.Zoom
@@ -548,7 +548,7 @@ Public Class Form1
             AddHandler pb.Click, AddressOf FolderClick
             Dim Labl As New Label()
             Labl.Text = IO.Path.GetFileName(FolderPath)
-            Labl.Location = New Point(FolderTop(FolderNumber), Panel1.Height - 20)
+            Labl.Location = New Point(FolderLeft(FolderNumber), Panel1.Height - 20)
             Labl.AutoSize = False
             Labl.Size = New Size((Panel1.Height - 24), 20)
             Labl.TextAlign = ContentAlignment.TopCenter
